@@ -132,7 +132,7 @@ Public Class criticalADBCommand
 
                             'CHECK PAUSE
                             If checkTime.Elapsed.TotalMilliseconds > 3000 AndAlso DEFAULT_SCREENCAST_AUDIO_index > 0 Then
-                                clsAudioRecorder.pause()
+                                clsAudioRecorder.pause(False)
                             End If
 
 

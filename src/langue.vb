@@ -174,19 +174,6 @@ Module langue
     Public LNG_PURCHASE_13 As String
     Public LNG_PURCHASE_14 As String
 
-    ''' <summary>
-    ''' The W entry points exchange UTF-16 strings, unlike the ANSI declarations in the ini module.
-    ''' Both sets are private, so the names do not clash.
-    ''' </summary>
-    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" _
-        Alias "WritePrivateProfileStringW" (ByVal lpApplicationName As [String], _
-        ByVal lpKeyName As [String], ByVal lpString As [String], _
-        ByVal lpFileName As [String]) As Int32
-    Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" _
-        Alias "GetPrivateProfileStringW" (ByVal lpApplicationName As [String], _
-        ByVal lpKeyName As [String], ByVal lpDefault As [String], _
-        ByVal lpReturnedString As [String], ByVal nSize As Int32, _
-        ByVal lpFileName As [String]) As Int32
     ' GetPrivateProfile functions  
     '------------------------------------------------------------------------------  
     Public Function INIRead(ByVal INIPath As [String], ByVal SectionName As [String], _
