@@ -102,7 +102,7 @@ Public Class criticalADBCommand
                         size = " --size " & size.Trim
                     End If
 
-                    Dim ADBFile As String = "adb\adb.exe"
+                    Dim ADBFile As String = IO.Path.Combine(Application.StartupPath, "adb", "adb.exe")
                     Dim ADBParam As String = ""
                     If mISREGISTERED = True Then
                         ' The bitrate setting is multiplied by 1000, so a setting of 4000 gives
@@ -118,7 +118,7 @@ Public Class criticalADBCommand
                     process.StartInfo.CreateNoWindow = True
                     process.StartInfo.FileName = ADBFile
                     process.StartInfo.Arguments = ADBParam
-                    process.StartInfo.WorkingDirectory = Application.StartupPath & "\adb\"
+                    process.StartInfo.WorkingDirectory = IO.Path.Combine(Application.StartupPath, "adb")
 
                     Dim checkTime As New Stopwatch
 
@@ -181,7 +181,7 @@ Public Class criticalADBCommand
                 ' pulled.
                 For j = 0 To i - 1
                     RaiseEvent videoRunning(1, LNG_MAIN_43 & " " & (j + 1).ToString & "/" & i.ToString)
-                    Dim ADBFile As String = "adb\adb.exe"
+                    Dim ADBFile As String = IO.Path.Combine(Application.StartupPath, "adb", "adb.exe")
                     Dim ADBParam As String = "-s " & mSerial & " pull " & mDistantPath & "sc_tmp" & j.ToString & ".mp4 " & TempPath & "sc_tmp" & j.ToString & ".mp4"
                     process.StartInfo.UseShellExecute = False
                     process.StartInfo.RedirectStandardOutput = True
@@ -189,7 +189,7 @@ Public Class criticalADBCommand
                     process.StartInfo.CreateNoWindow = True
                     process.StartInfo.FileName = ADBFile
                     process.StartInfo.Arguments = ADBParam
-                    process.StartInfo.WorkingDirectory = Application.StartupPath & "\adb\"
+                    process.StartInfo.WorkingDirectory = IO.Path.Combine(Application.StartupPath, "adb")
                     process.Start()
                     If process IsNot Nothing Then
                         Do While process.HasExited = False
@@ -328,7 +328,7 @@ Public Class criticalADBCommand
     Public Sub DoGetScreenShot()
         Try
             If File.Exists(TempPath & "sc_tmp.png") Then File.Delete(TempPath & "sc_tmp.png")
-            Dim ADBFile As String = "adb\adb.exe"
+            Dim ADBFile As String = IO.Path.Combine(Application.StartupPath, "adb", "adb.exe")
             Dim ADBParam As String = "-s " & mSerial & " shell screencap -p " & mDistantPath & "sc_tmp.png"
             process.StartInfo.UseShellExecute = False
             process.StartInfo.RedirectStandardOutput = True
@@ -336,7 +336,7 @@ Public Class criticalADBCommand
             process.StartInfo.CreateNoWindow = True
             process.StartInfo.FileName = ADBFile
             process.StartInfo.Arguments = ADBParam
-            process.StartInfo.WorkingDirectory = Application.StartupPath & "\adb\"
+            process.StartInfo.WorkingDirectory = IO.Path.Combine(Application.StartupPath, "adb")
             process.Start()
             If process IsNot Nothing Then
                 Do While process.HasExited = False
@@ -353,7 +353,7 @@ Public Class criticalADBCommand
             processPull.StartInfo.CreateNoWindow = True
             processPull.StartInfo.FileName = ADBFile
             processPull.StartInfo.Arguments = "-s " & mSerial & " pull " & mDistantPath & "sc_tmp.png " & TempPath & "sc_tmp.png"
-            processPull.StartInfo.WorkingDirectory = Application.StartupPath & "\adb\"
+            processPull.StartInfo.WorkingDirectory = IO.Path.Combine(Application.StartupPath, "adb")
             processPull.Start()
             If processPull IsNot Nothing Then
                 Do While processPull.HasExited = False
@@ -376,7 +376,7 @@ Public Class criticalADBCommand
                 processFB.StartInfo.CreateNoWindow = True
                 processFB.StartInfo.FileName = ADBFile
                 processFB.StartInfo.Arguments = "-s " & mSerial & " pull /dev/graphics/fb0 " & TempPath & "sc_tmp.fb0"
-                processFB.StartInfo.WorkingDirectory = Application.StartupPath & "\adb\"
+                processFB.StartInfo.WorkingDirectory = IO.Path.Combine(Application.StartupPath, "adb")
                 processFB.Start()
                 If processFB IsNot Nothing Then
                     Do While processFB.HasExited = False

@@ -31,19 +31,19 @@ Module ini
         On Error Resume Next
 
         Dim tmpPath As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData)
-        ' Guarantees a trailing backslash so the plain concatenations below form valid paths. For
-        ' example, "...\AppData\Roaming" becomes "...\AppData\Roaming\".
-        If tmpPath.Substring(tmpPath.Length - 1, 1) <> "\" Then tmpPath &= "\"
+        ' Guarantees a trailing separator so the plain concatenations below form valid paths. For
+        ' example, "...\AppData\Roaming" becomes "...\AppData\Roaming\" on Windows.
+        If tmpPath.Substring(tmpPath.Length - 1, 1) <> Path.DirectorySeparatorChar Then tmpPath &= Path.DirectorySeparatorChar
 
         If FolderExists(tmpPath) = True Then
             ' App Data exists
             defaultLocation = tmpPath
 
-            defaultLocation &= "Symenex\"
+            defaultLocation &= "Symenex" & Path.DirectorySeparatorChar
             If FolderExists(defaultLocation) = False Then
                 MkDir(defaultLocation)
             End If
-            defaultLocation &= "ScreenCast\"
+            defaultLocation &= "ScreenCast" & Path.DirectorySeparatorChar
             If FolderExists(defaultLocation) = False Then
                 MkDir(defaultLocation)
             End If
@@ -53,16 +53,16 @@ Module ini
             If FolderExists(tempPath) = False Then
                 MkDir(tempPath)
             End If
-            tempPath &= "tmp\"
+            tempPath &= "tmp" & Path.DirectorySeparatorChar
             If FolderExists(tempPath) = False Then
                 MkDir(tempPath)
             End If
             'ConfigIniPath
-            tmpPath &= "Symenex\"
+            tmpPath &= "Symenex" & Path.DirectorySeparatorChar
             If FolderExists(tmpPath) = False Then
                 MkDir(tmpPath)
             End If
-            tmpPath &= "ScreenCast\"
+            tmpPath &= "ScreenCast" & Path.DirectorySeparatorChar
             If FolderExists(tmpPath) = False Then
                 MkDir(tmpPath)
             End If
@@ -70,9 +70,9 @@ Module ini
 
         Else
             defaultLocation = Application.StartupPath
-            If defaultLocation.Substring(defaultLocation.Length - 1, 1) <> "\" Then defaultLocation &= "\"
+            If defaultLocation.Substring(defaultLocation.Length - 1, 1) <> Path.DirectorySeparatorChar Then defaultLocation &= Path.DirectorySeparatorChar
             tempPath = defaultLocation
-            tmpPath = Application.StartupPath & "\Config.ini"
+            tmpPath = Path.Combine(Application.StartupPath, "Config.ini")
         End If
         ' LireINI, EcrireINI, SupprimeINI, SectionsINI and removeIni all use Fichier when no path
         ' is passed, so this function must run before any of them.

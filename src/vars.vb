@@ -94,19 +94,19 @@ Module vars
 
     Function GetSpecialFolderPath_Screenshot() As String
         GetSpecialFolderPath_Screenshot = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
-        If Right(GetSpecialFolderPath_Screenshot, 1) <> "\" Then GetSpecialFolderPath_Screenshot = GetSpecialFolderPath_Screenshot & "\"
-        GetSpecialFolderPath_Screenshot = GetSpecialFolderPath_Screenshot & "Symenex\"
+        If Right(GetSpecialFolderPath_Screenshot, 1) <> Path.DirectorySeparatorChar Then GetSpecialFolderPath_Screenshot = GetSpecialFolderPath_Screenshot & Path.DirectorySeparatorChar
+        GetSpecialFolderPath_Screenshot = GetSpecialFolderPath_Screenshot & "Symenex" & Path.DirectorySeparatorChar
         If ini.FolderExists(GetSpecialFolderPath_Screenshot) = False Then MkDir(GetSpecialFolderPath_Screenshot)
-        GetSpecialFolderPath_Screenshot = GetSpecialFolderPath_Screenshot & "Screenshot\"
+        GetSpecialFolderPath_Screenshot = GetSpecialFolderPath_Screenshot & "Screenshot" & Path.DirectorySeparatorChar
         If ini.FolderExists(GetSpecialFolderPath_Screenshot) = False Then MkDir(GetSpecialFolderPath_Screenshot)
     End Function
 
     Function GetSpecialFolderPath_Videos() As String
         GetSpecialFolderPath_Videos = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
-        If Right(GetSpecialFolderPath_Videos, 1) <> "\" Then GetSpecialFolderPath_Videos = GetSpecialFolderPath_Videos & "\"
-        GetSpecialFolderPath_Videos = GetSpecialFolderPath_Videos & "Symenex\"
+        If Right(GetSpecialFolderPath_Videos, 1) <> Path.DirectorySeparatorChar Then GetSpecialFolderPath_Videos = GetSpecialFolderPath_Videos & Path.DirectorySeparatorChar
+        GetSpecialFolderPath_Videos = GetSpecialFolderPath_Videos & "Symenex" & Path.DirectorySeparatorChar
         If ini.FolderExists(GetSpecialFolderPath_Videos) = False Then MkDir(GetSpecialFolderPath_Videos)
-        GetSpecialFolderPath_Videos = GetSpecialFolderPath_Videos & "Videos\"
+        GetSpecialFolderPath_Videos = GetSpecialFolderPath_Videos & "Videos" & Path.DirectorySeparatorChar
         If ini.FolderExists(GetSpecialFolderPath_Videos) = False Then MkDir(GetSpecialFolderPath_Videos)
     End Function
 

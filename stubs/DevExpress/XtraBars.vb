@@ -351,6 +351,15 @@ Namespace DevExpress.XtraBars.Ribbon
             End Set
         End Property
 
+        ''' <summary>
+        ''' Creates the handle before Show raises Load: Mono raises Load while it creates the handle,
+        ''' before it records the handle's thread, and InvokeRequired then answers False to other threads.
+        ''' </summary>
+        Protected Overrides Sub SetVisibleCore(value As Boolean)
+            If value AndAlso Not IsHandleCreated Then CreateHandle()
+            MyBase.SetVisibleCore(value)
+        End Sub
+
         Public Property AllowDisplayRibbon As Boolean
             Get
                 Return mAllowDisplayRibbon
