@@ -314,6 +314,9 @@ Public Class criticalADBCommand
                         File.Move(TempPath & "sc_tmp_merged.mp4", FindCorrectName(DEFAULTOUTPUT_VIDEO & replaceWrongCharacters(DEFAULT_SCREENCAST_NAME) & ".mp4")) 'copy without audio
                     End If
                 End If
+            Else
+                ' No screenrecord on the device: nothing was recorded.
+                RaiseEvent videoRunning(-1, LNG_MAIN_48)
             End If
         Catch ex As Exception
             ' Any exception reports status -1; videoDone is raised in every case through Finally.

@@ -1,7 +1,8 @@
 ' Stand-in for the adb program that the app ships in its adb folder, and for the Android devices
 ' behind it. Each device is a folder under the devices folder (the ADB_DEVICES setting, by default
 ' "devices" beside this program), named by its serial and holding its state:
-'   device.txt   state=device|unauthorized|offline, battery=<level>, screen=on|off
+'   device.txt   state=device|unauthorized|offline, battery=<level>, screen=on|off, and
+'                timelimit=<seconds>, screenrecord's default time limit (180 as on a device)
 '   build.prop   the properties that getprop answers, one name=value a line
 '   screen.png   what the screen shows
 '   fs/          the device's files; /system/bin/screencap, /system/bin/screenrecord and
@@ -299,7 +300,7 @@ Module Adb
     ''' completes the file all the same, as screenrecord does when its adb connection drops.
     ''' </summary>
     Private Function ScreenRecord(device As Device, tokens As String()) As Integer
-        Dim limit As Integer = 180
+        Dim limit As Integer = CInt(device.Value("timelimit", "180"))
         Dim size As String = Nothing
         Dim bitRate As Long = 4000000
         Dim i As Integer = 1
