@@ -135,7 +135,7 @@ Public Class FFConverter
             Dim progName As String = "ffmpeg"
             ' The input is read as one raw RGB32 frame of 480x800, so the dump must hold 480 * 800
             ' * 4 = 1,536,000 bytes.
-            Dim myargs As String = "-vframes 1 -vcodec rawvideo -f rawvideo -pix_fmt rgb32 -s 480x800 -i " + ini.TempPath + "sc_tmp.fb0 -f image2 -vcodec png " + ini.TempPath + "sc_tmp.png"
+            Dim myargs As String = "-vcodec rawvideo -f rawvideo -pix_fmt rgb32 -s 480x800 -i " + ini.TempPath + "sc_tmp.fb0 -vframes 1 -f image2 -vcodec png " + ini.TempPath + "sc_tmp.png"
             log += myargs + vbNewLine
 
             ' Shell execution must be off for the output streams to be redirected.

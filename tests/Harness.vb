@@ -14,6 +14,12 @@ Public Module Harness
         Environment.SetEnvironmentVariable("HOME", Home)
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(Home, ".config"))
         Environment.SetEnvironmentVariable("ADB_DEVICES", Path.Combine(Home, "devices"))
+        ' A fresh Config.ini that sends screenshots and videos into this test's folders.
+        File.Delete(screencast.ini.getDefaultIniPath())
+        For Each folder As String In {"Screenshot", "Videos"}
+            Directory.CreateDirectory(Path.Combine(Home, folder))
+            screencast.ini.EcrireINI("OUTPUT", If(folder = "Videos", "DIR_VIDEO", "DIR_SCREENSHOT"), Path.Combine(Home, folder) & Path.DirectorySeparatorChar)
+        Next
         screencast.vars.mirroring = False
         screencast.vars.mISREGISTERED = False
     End Sub
@@ -71,3 +77,54 @@ Public Module Harness
         Return screencast.ini.LireINI(section, key, "")
     End Function
 End Module
+
+''' <summary>
+''' Answers the message boxes the program shows while it lives, in order, with the buttons named,
+''' and keeps their texts.
+''' </summary>
+Public Class MessageBoxAnswers
+    Implements IDisposable
+
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly mAnswers As String()
+    Private ReadOnly mSeen As New List(Of Form)
+    Private ReadOnly mTimer As Threading.Timer
+
+    Public Sub New(ParamArray answers As String())
+        mAnswers = answers
+        mTimer = New Threading.Timer(AddressOf Poll, Nothing, 100, 100)
+    End Sub
+
+    Private Sub Poll(state As Object)
+        SyncLock mSeen
+            Try
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If box.GetType().Name <> "MessageBoxForm" OrElse Not box.Visible OrElse mSeen.Contains(box) Then Continue For
+                    Dim text As Object = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)
+                    Dim answer As String = mAnswers(Math.Min(mSeen.Count, mAnswers.Length - 1))
+                    For Each button As Button In box.Controls.OfType(Of Button)()
+                        If button.Text = answer Then
+                            mSeen.Add(box)
+                            SyncLock Messages
+                                Messages.Add(CStr(text))
+                            End SyncLock
+                            box.BeginInvoke(New Action(AddressOf button.PerformClick))
+                        End If
+                    Next
+                Next
+            Catch ex As InvalidOperationException
+                ' The list of open forms changed while it was read: the next tick reads it again.
+            End Try
+        End SyncLock
+    End Sub
+
+    Public Function Count() As Integer
+        SyncLock Messages
+            Return Messages.Count
+        End SyncLock
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mTimer.Dispose()
+    End Sub
+End Class

@@ -50,13 +50,9 @@ Namespace RegawMOD.Android
             Dim info As New ProcessStartInfo(AdbPath, command.Arguments) With {
                 .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .CreateNoWindow = True}
             Using p As Process = Process.Start(info)
-                Dim output As New System.Text.StringBuilder
-                AddHandler p.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock output : output.AppendLine(e.Data) : End SyncLock
-                AddHandler p.ErrorDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock output : output.AppendLine(e.Data) : End SyncLock
-                p.BeginOutputReadLine()
-                p.BeginErrorReadLine()
+                Dim output As Threading.Tasks.Task(Of String) = p.StandardOutput.ReadToEndAsync()
+                Dim errors As Threading.Tasks.Task(Of String) = p.StandardError.ReadToEndAsync()
                 If p.WaitForExit(command.Timeout) Then
-                    p.WaitForExit()
                     exitCode = p.ExitCode
                 Else
                     Try
@@ -65,9 +61,7 @@ Namespace RegawMOD.Android
                     End Try
                     exitCode = -1
                 End If
-                SyncLock output
-                    Return output.ToString().TrimEnd(ControlChars.Cr, ControlChars.Lf)
-                End SyncLock
+                Return (output.Result & errors.Result).TrimEnd(ControlChars.Cr, ControlChars.Lf)
             End Using
         End Function
 
