@@ -14,7 +14,7 @@ Public Class CaptureTests
     End Function
 
     Private Shared Sub TakeShot(form As screencast.main, count As Integer)
-        PumpUntil(Function() form.PictureBox2.Image IsNot Nothing AndAlso form.infoPanelCtl.btnTakeScreenShot.Enabled)
+        WaitReady(form)
         form.infoPanelCtl.btnTakeScreenShot.PerformClick()
         PumpUntil(Function() Shots().Length = count AndAlso form.infoPanelCtl.btnTakeScreenShot.Enabled)
     End Sub
@@ -50,7 +50,7 @@ Public Class CaptureTests
             TakeShot(form, 1)
             Assert.Equal({"screenshot.bmp"}, Shots())
             Dim shot As Bitmap = Load("screenshot.bmp")
-            Assert.Equal(Imaging.ImageFormat.Bmp, shot.RawFormat)
+            Assert.Equal("BM", Text.Encoding.ASCII.GetString(File.ReadAllBytes(Path.Combine(screencast.vars.DEFAULTOUTPUT_SCREENSHOT, "screenshot.bmp")), 0, 2))
             ' Turned half a turn, the blue left half stands at the right; red and blue swap.
             Assert.Equal(Color.FromArgb(255, 10, 30, 200).ToArgb(), shot.GetPixel(5, 30).ToArgb())
             Assert.Equal(Color.FromArgb(255, 255, 0, 0).ToArgb(), shot.GetPixel(34, 30).ToArgb())
@@ -88,7 +88,7 @@ Public Class CaptureTests
         OnUi(Sub()
             AddDevice("MIRROR1")
             Dim form As screencast.main = StartMain()
-            PumpUntil(Function() form.PictureBox2.Image IsNot Nothing AndAlso form.infoPanelCtl.btnTakeScreenShot.Enabled)
+            WaitReady(form)
         form.infoPanelCtl.CheckBox1.Checked = True
             Assert.True(screencast.vars.mirroring)
             form.infoPanelCtl.btnTakeScreenShot.PerformClick()

@@ -14,6 +14,9 @@ Public Module Harness
         Environment.SetEnvironmentVariable("HOME", Home)
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(Home, ".config"))
         Environment.SetEnvironmentVariable("ADB_DEVICES", Path.Combine(Home, "devices"))
+        ' The program runs "mp4box" by its bare name: the stand-in lies in the tools folder.
+        Dim tools As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "tools")
+        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(tools) Then Environment.SetEnvironmentVariable("PATH", tools & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
         ' A fresh Config.ini that sends screenshots and videos into this test's folders.
         File.Delete(screencast.ini.getDefaultIniPath())
         For Each folder As String In {"Screenshot", "Videos"}
@@ -64,6 +67,11 @@ Public Module Harness
         PumpUntil(Function() form.infoPanelCtl.Visible OrElse form.errorPanelCtl.Visible OrElse form.autorizePanelCtl.Visible)
         Return form
     End Function
+
+    ''' <summary>Waits for the preview shot that selecting a device takes, and the buttons it holds.</summary>
+    Public Sub WaitReady(form As screencast.main)
+        PumpUntil(Function() form.PictureBox2.Image IsNot Nothing AndAlso form.infoPanelCtl.btnTakeScreenShot.Enabled)
+    End Sub
 
     Public Sub CloseAll()
         For Each open As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
