@@ -10,7 +10,7 @@ Public Class About
     End Sub
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Try
-            System.Diagnostics.Process.Start("http://www.vendor.example")
+            ini.ShellExecLaunchFile("http://www.vendor.example", "", "")
         Catch firstex As Exception
 
         End Try
@@ -56,7 +56,7 @@ Public Class About
 
     Private Sub LinkLabel4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked
         Try
-            System.Diagnostics.Process.Start("http://www.ffmpeg.org")
+            ini.ShellExecLaunchFile("http://www.ffmpeg.org", "", "")
         Catch firstex As Exception
 
         End Try
@@ -66,7 +66,7 @@ Public Class About
         Try
             ' The target is read from the label text, so editing LinkLabel5.Text changes where it
             ' goes; the other links hardcode their URL.
-            System.Diagnostics.Process.Start(LinkLabel5.Text)
+            ini.ShellExecLaunchFile(LinkLabel5.Text, "", "")
         Catch firstex As Exception
 
         End Try
@@ -79,12 +79,12 @@ Public Class About
 
         ' LANGUAGE starts empty, so the English page opens unless it holds exactly "Francais".
         If LANGUAGE = "Francais" Then
-            System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_FR")
+            ini.ShellExecLaunchFile("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_FR", "", "")
             Me.Close()
         Else
             'anglais
 
-            System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_EN")
+            ini.ShellExecLaunchFile("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_EN", "", "")
             Me.Close()
         End If
 

@@ -24,10 +24,10 @@ Public Class Purchase
         ' Only the exact value "Francais" picks the French payment page; every other language gets
         ' the English one. The dialog closes right after the page is opened.
         If LANGUAGE = "Francais" Then
-            System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_FR")
+            ini.ShellExecLaunchFile("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_FR", "", "")
             Me.Close()
         Else
-            System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_EN")
+            ini.ShellExecLaunchFile("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_EN", "", "")
             Me.Close()
         End If
     End Sub
@@ -37,20 +37,20 @@ Public Class Purchase
     ''' </summary>
     Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
         If LANGUAGE = "Francais" Then
-            System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_FR")
+            ini.ShellExecLaunchFile("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_FR", "", "")
             Me.Close()
         Else
-            System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_EN")
+            ini.ShellExecLaunchFile("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_EN", "", "")
             Me.Close()
         End If
     End Sub
 
     Private Sub BtnBuy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBuy.Click
         If LANGUAGE = "Francais" Then
-            System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_FR")
+            ini.ShellExecLaunchFile("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_FR", "", "")
             Me.Close()
         Else
-            System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_EN")
+            ini.ShellExecLaunchFile("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_EN", "", "")
             Me.Close()
         End If
     End Sub

@@ -725,9 +725,9 @@ Public Class main
                 ThreadPool.QueueUserWorkItem(AddressOf videoRecorder)
             Else
                 If vars.LANGUAGE = "Francais" Then
-                    System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_HOSTED_BUTTON_ID_FR")
+                    ini.ShellExecLaunchFile("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_HOSTED_BUTTON_ID_FR", "", "")
                 Else
-                    System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_HOSTED_BUTTON_ID_EN")
+                    ini.ShellExecLaunchFile("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_HOSTED_BUTTON_ID_EN", "", "")
                 End If
             End If
         End If
@@ -957,7 +957,7 @@ Public Class main
     Private Delegate Sub modifyTextDelegate(ByVal instatus As Integer, ByVal statusText As String)
 
     Private Sub BarButtonItem7_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem7.ItemClick
-        System.Diagnostics.Process.Start("www.symenex.com")
+        ini.ShellExecLaunchFile("www.symenex.com", "", "")
     End Sub
 
     Private Sub Outputdir_ListItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ListItemClickEventArgs) Handles Outputdir.ListItemClick

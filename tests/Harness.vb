@@ -73,6 +73,29 @@ Public Module Harness
         PumpUntil(Function() form.PictureBox2.Image IsNot Nothing AndAlso form.infoPanelCtl.btnTakeScreenShot.Enabled)
     End Sub
 
+    ''' <summary>Runs action on the first visible form of that type, from inside its modal loop if need be.</summary>
+    Public Sub WhenShown(typeName As String, action As Action(Of Form))
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim shown As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = typeName AndAlso f.Visible)
+                                   If shown Is Nothing Then Return
+                                   timer.Dispose()
+                                   action(shown)
+                               End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>Raises a bar item's event as the status bar does when it is clicked.</summary>
+    Public Sub RaiseItemEvent(item As Object, eventName As String, args As EventArgs)
+        Dim field As Reflection.FieldInfo = Nothing
+        Dim type As Type = item.GetType()
+        While field Is Nothing
+            field = type.GetField(eventName & "Event", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            type = type.BaseType
+        End While
+        CType(field.GetValue(item), [Delegate]).DynamicInvoke(item, args)
+    End Sub
+
     Public Sub CloseAll()
         For Each open As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
             open.Close()
