@@ -111,7 +111,7 @@ End Module
 
 ''' <summary>
 ''' Answers the message boxes the program shows while it lives, in order, with the buttons named,
-''' and keeps their texts.
+''' and keeps their texts. It looks for them from the main thread, between the messages it handles.
 ''' </summary>
 Public Class MessageBoxAnswers
     Implements IDisposable
@@ -119,40 +119,31 @@ Public Class MessageBoxAnswers
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly mAnswers As String()
     Private ReadOnly mSeen As New List(Of Form)
-    Private ReadOnly mTimer As Threading.Timer
+    Private ReadOnly mTimer As New Timer With {.Interval = 100}
 
     Public Sub New(ParamArray answers As String())
         mAnswers = answers
-        mTimer = New Threading.Timer(AddressOf Poll, Nothing, 100, 100)
+        AddHandler mTimer.Tick, AddressOf Poll
+        mTimer.Start()
     End Sub
 
-    Private Sub Poll(state As Object)
-        SyncLock mSeen
-            Try
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If box.GetType().Name <> "MessageBoxForm" OrElse Not box.Visible OrElse mSeen.Contains(box) Then Continue For
-                    Dim text As Object = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)
-                    Dim answer As String = mAnswers(Math.Min(mSeen.Count, mAnswers.Length - 1))
-                    For Each button As Button In box.Controls.OfType(Of Button)()
-                        If button.Text = answer Then
-                            mSeen.Add(box)
-                            SyncLock Messages
-                                Messages.Add(CStr(text))
-                            End SyncLock
-                            box.BeginInvoke(New Action(AddressOf button.PerformClick))
-                        End If
-                    Next
-                Next
-            Catch ex As InvalidOperationException
-                ' The list of open forms changed while it was read: the next tick reads it again.
-            End Try
-        End SyncLock
+    Private Sub Poll(sender As Object, e As EventArgs)
+        For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If box.GetType().Name <> "MessageBoxForm" OrElse Not box.Visible OrElse mSeen.Contains(box) Then Continue For
+            Dim text As Object = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)
+            Dim answer As String = mAnswers(Math.Min(mSeen.Count, mAnswers.Length - 1))
+            For Each button As Button In box.Controls.OfType(Of Button)()
+                If button.Text = answer Then
+                    mSeen.Add(box)
+                    Messages.Add(CStr(text))
+                    box.BeginInvoke(New Action(AddressOf button.PerformClick))
+                End If
+            Next
+        Next
     End Sub
 
     Public Function Count() As Integer
-        SyncLock Messages
-            Return Messages.Count
-        End SyncLock
+        Return Messages.Count
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
