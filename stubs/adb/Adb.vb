@@ -192,13 +192,7 @@ Module Adb
         Select Case program
             Case "getprop"
                 Dim props As Dictionary(Of String, String) = ReadPairs(Path.Combine(device.Folder, "build.prop"))
-                If tokens.Length = 1 Then
-                    For Each pair As KeyValuePair(Of String, String) In props
-                        Say("[" & pair.Key & "]: [" & pair.Value & "]")
-                    Next
-                Else
-                    Say(If(props.ContainsKey(arg(1)), props(arg(1)), ""))
-                End If
+                Say(If(props.ContainsKey(arg(1)), props(arg(1)), ""))
                 Return 0
             Case "date"
                 Say(DateTime.UtcNow.ToString("ddd MMM dd HH:mm:ss 'GMT' yyyy", CultureInfo.InvariantCulture))
