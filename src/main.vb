@@ -880,6 +880,7 @@ Public Class main
                         If bConnected = False Then
                             TimerCheckAlive.Enabled = False
                             ScanForDevices()
+                            Exit For
                         End If
                     End If
 

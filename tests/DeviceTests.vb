@@ -71,17 +71,25 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
-    Public Sub WatchNoticesTheSelectedDeviceGoneAndShowsTheErrorPanel()
+    Public Sub WatchSelectsTheNextDeviceAndShowsTheErrorPanelWhenTheLastIsGone()
         OnUi(Sub()
-            Dim folder As String = AddDevice("EEE555")
+            Dim first As String = AddDevice("EEE555")
+            Dim second As String = AddDevice("FFF666")
             Dim form As screencast.main = StartMain()
-            Assert.True(form.infoPanelCtl.Visible)
             Assert.True(form.TimerCheckAlive.Enabled)
-            PumpUntil(Function() form.PictureBox2.Image IsNot Nothing)
+            WaitReady(form)
 
-            File.WriteAllText(Path.Combine(folder, "device.txt"), "state=offline")
-            PumpUntil(Function() form.errorPanelCtl.Visible, 15)
-            Assert.Equal("Error - No Devices Connected", form.TextBox1.Text)
+            Using answers As New MessageBoxAnswers("OK")
+                File.WriteAllText(Path.Combine(first, "device.txt"), "state=offline")
+                PumpUntil(Function() screencast.vars.currentSerialSelected = "FFF666" AndAlso form.TimerCheckAlive.Enabled, 15)
+                Assert.Equal("MAKER MODEL FFF666", form.LabelModel.Text)
+                WaitReady(form)
+
+                File.WriteAllText(Path.Combine(second, "device.txt"), "state=offline")
+                PumpUntil(Function() form.errorPanelCtl.Visible, 15)
+                Assert.Equal("Error - No Devices Connected", form.TextBox1.Text)
+                Assert.Empty(answers.Messages)
+            End Using
              End Sub)
     End Sub
 
