@@ -145,6 +145,48 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub RecordsWebsiteAboutAndBuyAreHandedToTheSystemsHandler()
+        OnUi(Sub()
+            ' The logging xdg-open goes first on PATH; it writes what it is given to opened.log.
+            Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
+            Environment.SetEnvironmentVariable("PATH", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "handler") & Path.PathSeparator & oldPath)
+            Try
+                Dim log As String = Path.Combine(Home, "opened.log")
+                Dim opened As Func(Of Integer, Boolean) = Function(n) File.Exists(log) AndAlso File.ReadAllLines(log).Length = n
+                Dim form As screencast.main = StartMain()
+                PumpUntil(Function() opened(1))
+                Dim purchase As screencast.Purchase = Application.OpenForms.OfType(Of screencast.Purchase)().Single()
+
+                RaiseItemEvent(form.Outputdir, "ListItemClick", New DevExpress.XtraBars.ListItemClickEventArgs(0))
+                PumpUntil(Function() opened(2))
+                RaiseItemEvent(form.Outputdir, "ListItemClick", New DevExpress.XtraBars.ListItemClickEventArgs(1))
+                PumpUntil(Function() opened(3))
+                RaiseItemEvent(form.BarButtonItem7, "ItemClick", New DevExpress.XtraBars.ItemClickEventArgs(form.BarButtonItem7))
+                PumpUntil(Function() opened(4))
+                WhenShown("About", Sub(dialog)
+                                       Dim link As LinkLabel = CType(dialog, screencast.About).LinkLabel1
+                                       GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+                                       PumpUntil(Function() opened(5))
+                                       dialog.Close()
+                                   End Sub)
+                RaiseItemEvent(form.BarButtonItem14, "ItemClick", New DevExpress.XtraBars.ItemClickEventArgs(form.BarButtonItem14))
+                purchase.BtnBuy.PerformClick()
+                PumpUntil(Function() opened(6))
+                Assert.False(purchase.Visible)
+
+                Assert.Equal({"http://www.symenex.com/setup.php?soft=AndroidScreencast",
+                              Path.Combine(Home, "Screenshot") & Path.DirectorySeparatorChar,
+                              Path.Combine(Home, "Videos") & Path.DirectorySeparatorChar,
+                              "www.symenex.com",
+                              "http://www.vendor.example",
+                              "https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID_EN"}, File.ReadAllLines(log))
+            Finally
+                Environment.SetEnvironmentVariable("PATH", oldPath)
+            End Try
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ClosingSavesTheNames()
         OnUi(Sub()
             Dim form As screencast.main = StartMain()
