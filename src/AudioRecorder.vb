@@ -69,7 +69,7 @@ Public Class audioRecorder
         Dim fname As String
         fname = ini.TempPath & mFilename
 
-        System.IO.File.WriteAllBytes(fname, memstream.GetBuffer)
+        System.IO.File.WriteAllBytes(fname, memstream.ToArray)
         memstream.Position = 0
 
     End Sub

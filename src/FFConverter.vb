@@ -205,6 +205,7 @@ Public Class FFConverter
             Raise(conversionStoppedEvent)
         Finally
             isConverting = False
+            process.Close()
         End Try
 
     End Sub

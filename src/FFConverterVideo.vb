@@ -106,7 +106,7 @@ Public Class FFConverterVideo
             End If
         Next
     End Sub
-    Public Sub launchConversion()
+    Public Sub launchConversion(parameter as String)
 
         Try
             finDeterminee = false
@@ -119,7 +119,7 @@ Public Class FFConverterVideo
             ' unleash the thread
             _workerThreadConversion = New Thread(AddressOf DoConvert)
             _workerThreadConversion.Name = "ffmpeg conversion"
-            _workerThreadConversion.Start()
+            _workerThreadConversion.Start(parameter)
 
 
         Catch ex As Exception
@@ -206,7 +206,7 @@ Public Class FFConverterVideo
                         End If
 
 
-                        Dim totalConversion As Int32
+                        Dim totalConversion As Int32 = mEndSeconds - mStartSeconds
 
                         Dim timeStart As Int32 = 0
 

@@ -40,6 +40,7 @@ Public Class NewVersion
     End Sub
 
     Private Sub mDownloader_FileDownloadFailed(ByVal ex As System.Exception) Handles mDownloader.FileDownloadFailed
+        MessageBox.Show("Error: " & ex.Message)
         Me.Close()
     End Sub
 

@@ -216,7 +216,7 @@ Public Class criticalADBCommand
                             File.Move(TempPath & "sc_tmp" & (i - 1).ToString & ".mp4", FindCorrectName(DEFAULTOUTPUT_VIDEO & replaceWrongCharacters(DEFAULT_SCREENCAST_NAME) & ".mp4"))
                         End If
                     End If
-                Else
+                ElseIf i > 1 Then
                     RaiseEvent videoRunning(1, LNG_MAIN_45)
                     Dim MP4Param As String = ""
                     Dim b As Integer = 0
@@ -240,7 +240,7 @@ Public Class criticalADBCommand
                         End If
                         MP4Param &= " " & TempPath & "sc_tmp_merged.mp4"
                     Else
-                        MP4Param &= " " & FindCorrectName(DEFAULTOUTPUT_VIDEO & replaceWrongCharacters(DEFAULT_SCREENCAST_NAME) & ".mp4")
+                        MP4Param &= " """ & FindCorrectName(DEFAULTOUTPUT_VIDEO & replaceWrongCharacters(DEFAULT_SCREENCAST_NAME) & ".mp4") & """"
                     End If
 
                     processConcat.StartInfo.UseShellExecute = False
@@ -298,9 +298,10 @@ Public Class criticalADBCommand
                         End If
 
                         ' A missing output is the only failure reported from the audio step; the
-                        ' ffmpeg exit code is not checked.
+                        ' ffmpeg exit code is not checked. The joined video is then kept without sound.
                         If File.Exists(mp4SynchroIn) = False Then
                             RaiseEvent videoRunning(-1, LNG_MAIN_47)
+                            File.Move(TempPath & "sc_tmp_merged.mp4", mp4SynchroIn)
                         End If
 
                         '4. DELETE VIDEOS
@@ -480,26 +481,29 @@ Public Class criticalADBCommand
         img1.Dispose()
         img1 = Nothing
         img2.Save(TempPath & "sc_tmp.png", Imaging.ImageFormat.Png)
+        img2.Dispose()
     End Sub
 
     Private Sub RotateImage(ByVal angle As Single)
 
         Dim img1 As New Bitmap(TempPath & "sc_tmp.png")
 
-        ' The canvas keeps the source width and height and turns about its centre. For a 90° turn
-        ' of a 1080x1920 image, the parts outside 1080x1920 are cut and the uncovered areas stay
-        ' empty.
-        Dim bmp As New Bitmap(img1.Width, img1.Height)
+        ' The image turns about the centre of the canvas. A quarter turn swaps the canvas's width
+        ' and height, so a 1080x1920 image turned by 90° gives 1920x1080.
+        Dim quarterTurn As Boolean = Math.Abs(angle Mod 180) = 90
+        Dim bmp As New Bitmap(If(quarterTurn, img1.Height, img1.Width), If(quarterTurn, img1.Width, img1.Height))
         Dim gfx As Graphics = Graphics.FromImage(bmp)
-        gfx.TranslateTransform(CType(img1.Width / 2, Single), CType(img1.Height / 2, Single))
+        gfx.TranslateTransform(CType(bmp.Width / 2, Single), CType(bmp.Height / 2, Single))
         gfx.RotateTransform(angle)
         gfx.TranslateTransform(CType(-img1.Width / 2, Single), CType(-img1.Height / 2, Single))
         gfx.DrawImage(img1, New Point(0, 0))
+        gfx.Dispose()
         ' Disposed before saving for the same reason as in invertColorBmp: the file is still held
         ' open.
         img1.Dispose()
         img1 = Nothing
         bmp.Save(TempPath & "sc_tmp.png", Imaging.ImageFormat.Png)
+        bmp.Dispose()
     End Sub
 #End Region
 

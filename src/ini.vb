@@ -139,7 +139,7 @@ Module ini
     Public Function ShellExecLaunchFile(ByVal strPathFile As String, ByVal strOpenInPath As String, ByVal strArguments As String) As Long
         Dim hwndDesktop As Integer
         hwndDesktop = 0
-        ShellExecLaunchFile = ShellExecute(hwndDesktop, "Open", strPathFile, "", strOpenInPath, SW_SHOWNORMAL)
+        ShellExecLaunchFile = ShellExecute(hwndDesktop, "Open", strPathFile, strArguments, strOpenInPath, SW_SHOWNORMAL)
     End Function
 
 
@@ -174,7 +174,7 @@ Module ini
                 If lenStr - i = 1 Then Exit While
                 If lenStr = -1 Then Exit While
                 Try
-                    outp.Add(Sections.Substring(i + 1, lenStr - i))
+                    outp.Add(Sections.Substring(i + 1, lenStr - i - 1))
                 Catch
                 End Try
                 i = lenStr

@@ -615,8 +615,10 @@ Public Class main
     Public Shared Function SafeImageFromFile(ByVal path As String) As System.Drawing.Image
         Try
             Using fs As New FileStream(path, FileMode.Open, FileAccess.Read)
-                Dim img As Object = System.Drawing.Image.FromStream(fs)
-                Return CType(img, System.Drawing.Image)
+                ' The image needs its stream for as long as it lives, so a copy is returned.
+                Using img As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+                    Return New Bitmap(img)
+                End Using
             End Using
         Catch ex As Exception
             Return Nothing
@@ -695,6 +697,10 @@ Public Class main
         _workerThreadCDLoad.Start()
     End Sub
     Private Sub TakeScreenShot()
+        ' A mirroring loop still running for the device selected before is ended first.
+        If Not _workerThreadCDLoad Is Nothing Then
+            _workerThreadCDLoad.Abort()
+        End If
         _workerThreadCDLoad = New System.Threading.Thread(AddressOf pictureTaker)
         _workerThreadCDLoad.Name = "picture taker"
         _workerThreadCDLoad.Start()

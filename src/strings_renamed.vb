@@ -104,9 +104,9 @@ Module strings_renamed
         If Right(value, 1) <> "\" Then value = value & "\"
     End Sub
 
-    Function rGetString(ByRef MainString As String,
-   ByRef StringBefore As String,
-    ByRef StringAfter As String,
+    Function rGetString(ByVal MainString As String,
+   ByVal StringBefore As String,
+    ByVal StringAfter As String,
         Optional ByRef StringLoop As Short = 1,
          Optional ByRef CapsSensetive As Boolean = False) As String
 
@@ -151,9 +151,9 @@ ERR:
 
     End Function
 
-    Function strExtractString(ByRef MainString As String,
-     ByRef StringBefore As String,
-      ByRef StringAfter As String,
+    Function strExtractString(ByVal MainString As String,
+     ByVal StringBefore As String,
+      ByVal StringAfter As String,
            Optional ByRef StringLoop As Short = 1,
             Optional ByRef CapsSensetive As Boolean = False) As String
 
@@ -200,7 +200,7 @@ ERR:
     Function RemoveChar(ByRef strString As String, ByRef strCharacter As String) As String
 
         Dim intCharLoop As Short = 1
-        Do While intCharLoop < Len(strString) And Not InStr(intCharLoop, strString, strCharacter) = 0
+        Do While intCharLoop <= Len(strString) And Not InStr(intCharLoop, strString, strCharacter) = 0
             RemoveChar = RemoveChar & Mid(strString, intCharLoop, InStr(InStr(intCharLoop, strString, strCharacter), strString, strCharacter) - intCharLoop)
             intCharLoop = InStr(intCharLoop, strString, strCharacter) + 1
         Loop
@@ -240,11 +240,6 @@ ERR:
         strReplace = "&"
         VideoSource_Re = FindAndReplace(VideoSource_Re, strSearch, strReplace)
 
-        strSearch = "%25"
-        strReplace = "%"
-        VideoSource_Re = FindAndReplace(VideoSource_Re, strSearch, strReplace)
-
-
         strSearch = "%3a"
         strReplace = ":"
         VideoSource_Re = FindAndReplace(VideoSource_Re, strSearch, strReplace)
@@ -259,6 +254,11 @@ ERR:
 
         strSearch = "%3d"
         strReplace = "="
+        VideoSource_Re = FindAndReplace(VideoSource_Re, strSearch, strReplace)
+
+        ' Last, so that a decoded "%" does not start another escape.
+        strSearch = "%25"
+        strReplace = "%"
         VideoSource_Re = FindAndReplace(VideoSource_Re, strSearch, strReplace)
 
         HTMLtoString = VideoSource_Re

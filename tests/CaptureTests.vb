@@ -54,6 +54,13 @@ Public Class CaptureTests
             ' Turned half a turn, the blue left half stands at the right; red and blue swap.
             Assert.Equal(Color.FromArgb(255, 10, 30, 200).ToArgb(), shot.GetPixel(5, 30).ToArgb())
             Assert.Equal(Color.FromArgb(255, 255, 0, 0).ToArgb(), shot.GetPixel(34, 30).ToArgb())
+            ' A quarter turn stands the 40x60 screen on its side, whole: the blue left half on top.
+            screencast.vars.DEFAULT_SCREENSHOT_ROTATE = "90"
+            TakeShot(form, 2)
+            shot = Load("screenshot_1.bmp")
+            Assert.Equal(New Size(60, 40), shot.Size)
+            Assert.Equal(Color.FromArgb(255, 255, 0, 0).ToArgb(), shot.GetPixel(30, 5).ToArgb())
+            Assert.Equal(Color.FromArgb(255, 10, 30, 200).ToArgb(), shot.GetPixel(30, 34).ToArgb())
              End Sub)
     End Sub
 
@@ -87,6 +94,7 @@ Public Class CaptureTests
     Public Sub MirroringDrawsShotsUntilClearedAndSavesOnlyTheFirst()
         OnUi(Sub()
             AddDevice("MIRROR1")
+            AddDevice("MIRROR2")
             Dim form As screencast.main = StartMain()
             WaitReady(form)
         form.infoPanelCtl.CheckBox1.Checked = True
@@ -97,6 +105,13 @@ Public Class CaptureTests
                           If form.PictureBox2.Image IsNot Nothing AndAlso Not drawn.Contains(form.PictureBox2.Image) Then drawn.Add(form.PictureBox2.Image)
                           Return drawn.Count >= 3
                       End Function)
+            ' Selecting the other device ends the loop that mirrored the first.
+            Dim loopField As Reflection.FieldInfo = GetType(screencast.main).GetField("_workerThreadCDLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim firstLoop As Threading.Thread = CType(loopField.GetValue(form), Threading.Thread)
+            form.ComboDevices.SelectedIndex = 1
+            PumpUntil(Function() form.LabelModel.Text = "MAKER MODEL MIRROR2")
+            PumpUntil(Function() Not firstLoop.IsAlive)
+            Assert.True(CType(loopField.GetValue(form), Threading.Thread).IsAlive)
             form.infoPanelCtl.CheckBox1.Checked = False
             PumpUntil(Function() form.infoPanelCtl.btnTakeScreenShot.Enabled)
             Assert.Equal({"screenshot.png"}, Shots())

@@ -68,7 +68,7 @@ Public Class StartTests
             Assert.Equal("JPG", ConfigValue("SCREENSHOT", "DEFAULTFORMAT"))
             screencast.ini.SupprimeINI("SCREENSHOT")
             Assert.Equal("", ConfigValue("SCREENSHOT", "DEFAULTFORMAT"))
-            Assert.Equal(New String() {"OUTPUT" & ChrW(0), "SCREENCAST" & ChrW(0)}, screencast.ini.SectionsINI().Cast(Of String)().ToArray())
+            Assert.Equal(New String() {"OUTPUT", "SCREENCAST"}, screencast.ini.SectionsINI().Cast(Of String)().ToArray())
              End Sub)
     End Sub
 End Class

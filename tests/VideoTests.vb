@@ -28,7 +28,7 @@ Public Class VideoTests
     End Sub
 
     Private Shared Function Video() As String
-        Return Path.Combine(screencast.vars.DEFAULTOUTPUT_VIDEO, "screencast.mp4")
+        Return Path.Combine(screencast.vars.DEFAULTOUTPUT_VIDEO, screencast.vars.DEFAULT_SCREENCAST_NAME & ".mp4")
     End Function
 
     <Fact>
@@ -77,6 +77,7 @@ Public Class VideoTests
             Dim form As screencast.main = StartMain()
             WaitReady(form)
             screencast.vars.mISREGISTERED = True
+            screencast.vars.DEFAULT_SCREENCAST_NAME = "my screencast"
             Using answers As New MessageBoxAnswers("OK")
                 form.infoPanelCtl.SimpleButton3.PerformClick()
                 PumpUntil(Function() form.castingPanelCtl.Visible AndAlso form.castingPanelCtl.Label2.Text = "Recording: 00:00:08")
@@ -87,6 +88,18 @@ Public Class VideoTests
             ' At least two whole 3 s segments, joined into one file.
             Assert.InRange(Duration(Video()), 5.5, 12)
             Assert.Equal("40,60", Probe(Video(), "stream=width,height").Split(ControlChars.Lf)(0))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConverterRunsTheGivenArgumentsAndReportsThePartOfTheSpanDone()
+        OnUi(Sub()
+            Dim output As String = Path.Combine(Home, "converted.mp4")
+            Dim converter As New screencast.FFConverterVideo With {.mStartSeconds = 0, .mEndSeconds = 3}
+            converter.launchConversion("-re -f lavfi -i testsrc=duration=3:size=64x64:rate=10 -c:v mpeg4 -y """ & output & """")
+            PumpUntil(Function() converter.pourcent > 0 AndAlso converter.pourcent < 100)
+            PumpUntil(Function() converter.mStatusConverter Is Nothing)
+            Assert.InRange(Duration(output), 2.5, 3.5)
              End Sub)
     End Sub
 
