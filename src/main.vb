@@ -906,8 +906,11 @@ Public Class main
     End Sub
 
     Private Sub adbCritical_ShotDone() Handles adbCritical.ShotDone
-        activateButtonTakeScreenShot(True, False)
-        drawShot(SafeImageFromFile(ini.TempPath + "sc_tmp." + vars.DEFAULT_SCREENSHOT_FORMAT.ToLower))
+        ' The last mirror shot can end after the window has closed; its controls are then left alone.
+        If Not closeAsked Then
+            activateButtonTakeScreenShot(True, False)
+            drawShot(SafeImageFromFile(ini.TempPath + "sc_tmp." + vars.DEFAULT_SCREENSHOT_FORMAT.ToLower))
+        End If
 
         If vars.mbOptionSaveScreenShot = True Then
             ' The image must be drawn before the move, because drawShot reads it from the temp
