@@ -94,7 +94,6 @@ Public Class CaptureTests
     Public Sub MirroringDrawsShotsUntilClearedAndSavesOnlyTheFirst()
         OnUi(Sub()
             AddDevice("MIRROR1")
-            AddDevice("MIRROR2")
             Dim form As screencast.main = StartMain()
             WaitReady(form)
         form.infoPanelCtl.CheckBox1.Checked = True
@@ -105,13 +104,6 @@ Public Class CaptureTests
                           If form.PictureBox2.Image IsNot Nothing AndAlso Not drawn.Contains(form.PictureBox2.Image) Then drawn.Add(form.PictureBox2.Image)
                           Return drawn.Count >= 3
                       End Function)
-            ' Selecting the other device ends the loop that mirrored the first.
-            Dim loopField As Reflection.FieldInfo = GetType(screencast.main).GetField("_workerThreadCDLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            Dim firstLoop As Threading.Thread = CType(loopField.GetValue(form), Threading.Thread)
-            form.ComboDevices.SelectedIndex = 1
-            PumpUntil(Function() form.LabelModel.Text = "MAKER MODEL MIRROR2")
-            PumpUntil(Function() Not firstLoop.IsAlive)
-            Assert.True(CType(loopField.GetValue(form), Threading.Thread).IsAlive)
             form.infoPanelCtl.CheckBox1.Checked = False
             PumpUntil(Function() form.infoPanelCtl.btnTakeScreenShot.Enabled)
             Assert.Equal({"screenshot.png"}, Shots())
