@@ -113,13 +113,13 @@ Public Class CaptureTests
     <Fact>
     Public Sub NamesAreCleanedAndMadeUnique()
         OnUi(Sub()
-            Assert.Equal("ab", screencast.strings_renamed.replaceWrongCharacters("a\/:*?""<>|#{}%~&b"))
-            Assert.Equal("", screencast.strings_renamed.replaceWrongCharacters(""))
+            Assert.Equal("ab", screencast.stringTools.replaceWrongCharacters("a\/:*?""<>|#{}%~&b"))
+            Assert.Equal("", screencast.stringTools.replaceWrongCharacters(""))
             Dim stem As String = Path.Combine(Home, "clip")
-            Assert.Equal(stem & ".mp4", screencast.strings_renamed.FindCorrectName(stem & ".mp4"))
+            Assert.Equal(stem & ".mp4", screencast.stringTools.FindCorrectName(stem & ".mp4"))
             File.WriteAllText(stem & ".mp4", "")
             File.WriteAllText(stem & "_1.mp4", "")
-            Assert.Equal(stem & "_2.mp4", screencast.strings_renamed.FindCorrectName(stem & ".mp4"))
+            Assert.Equal(stem & "_2.mp4", screencast.stringTools.FindCorrectName(stem & ".mp4"))
              End Sub)
     End Sub
 End Class

@@ -2,7 +2,7 @@ Imports System.Net
 Imports System.IO
 Imports System.Runtime.InteropServices
 
-Module strings_renamed
+Module stringTools
 
     Private Declare Ansi Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpszOp As String, ByVal lpszFile As String, ByVal lpszParams As String, ByVal lpszDir As String, ByVal FsShowCmd As Integer) As Integer
     Private Declare Ansi Function GetDesktopWindow Lib "user32" () As Integer
