@@ -21,7 +21,7 @@ Module adbModule
     ''' The parent /sdcard/Symenex/ is checked and created before AndroidScreencast/ because a plain
     ''' mkdir does not create missing parents. mDistantPath is set whatever the mkdir output was.
     ''' </summary>
-    Public Sub createADBDirectoryStruture(ByVal inDevice As RegawMOD.Android.Device)
+    Public Sub createADBDirectoryStructure(ByVal inDevice As RegawMOD.Android.Device)
 
         Dim adbComm As RegawMOD.Android.AdbCommand = RegawMOD.Android.Adb.FormAdbCommand(inDevice, "shell", "ls", "/sdcard/Symenex/")
         Dim ls As String = RegawMOD.Android.Adb.ExecuteAdbCommand(adbComm.WithTimeout(5000), False)

@@ -15,7 +15,7 @@ Public Class criticalADBCommand
     Private processAddAudio As New Process
 
     Private mSerial As String
-    Private mInVertColor As Boolean = False
+    Private mInvertColor As Boolean = False
     Private mVideoCancelled As Boolean = False
 #End Region
 
@@ -34,7 +34,7 @@ Public Class criticalADBCommand
         mSerial = inSerial
     End Sub
     Public Sub setInvertColors(ByVal inVal As Boolean)
-        mInVertColor = inVal
+        mInvertColor = inVal
     End Sub
 
 #Region "video recording"
@@ -395,7 +395,7 @@ Public Class criticalADBCommand
                 FF.DoConvert()
 
                 '2 bis : PROCESS ROTATION /INVERT
-                If mInVertColor = True Then
+                If mInvertColor = True Then
                     invertColorBmp()
                 End If
 
@@ -413,7 +413,7 @@ Public Class criticalADBCommand
             Else
 
                 '2 bis : PROCESS ROTATION /INVERT
-                If mInVertColor = True Then
+                If mInvertColor = True Then
                     invertColorBmp()
                 End If
 

@@ -26,7 +26,7 @@ Public Class main
 
     Private device As Device
     Private WithEvents myConvert As FFConverter
-    Private _workerThreadCDLoad As System.Threading.Thread
+    Private _workerThreadPictureTaker As System.Threading.Thread
     Private _workerThreadScan As System.Threading.Thread
     Private _workerThreadRecordVideo As System.Threading.Thread
 
@@ -177,7 +177,7 @@ Public Class main
     Private Sub main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.SetStyle(ControlStyles.AllPaintingInWmPaint, True)
         ini.getDefaultIniPath()
-        vars.retrieveVAriables()
+        vars.retrieveVariables()
         vars.LANGUAGE = ini.LireINI("LANGUE", "VALUE", "")
         adbCritical = New criticalADBCommand()
         SplitContainer2.Panel1.BackgroundImage = My.Resources.ResourceManager.GetObject("backphone_disconnected")
@@ -351,7 +351,7 @@ Public Class main
         Loop
     End Sub
 
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub main_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Clearing vars.mirroring lets a running pictureTaker loop leave after its current shot.
         ' The threads are then aborted and the controller disposed.
         closeAsked = True
@@ -362,8 +362,8 @@ Public Class main
             _workerThreadScan.Abort()
         End If
 
-        If Not _workerThreadCDLoad Is Nothing Then
-            _workerThreadCDLoad.Abort()
+        If Not _workerThreadPictureTaker Is Nothing Then
+            _workerThreadPictureTaker.Abort()
         End If
         If android IsNot Nothing Then
             android.Dispose()
@@ -394,8 +394,8 @@ Public Class main
             _workerThreadScan.Abort()
         End If
 
-        If Not _workerThreadCDLoad Is Nothing Then
-            _workerThreadCDLoad.Abort()
+        If Not _workerThreadPictureTaker Is Nothing Then
+            _workerThreadPictureTaker.Abort()
         End If
         ComboDevices.Items.Clear()
         ThreadPool.QueueUserWorkItem(AddressOf manualScanDevices)
@@ -540,7 +540,7 @@ Public Class main
             PictureBox2.Image = Nothing
             device = android.GetConnectedDevice(serial)
 
-            adbModule.createADBDirectoryStruture(device)
+            adbModule.createADBDirectoryStructure(device)
             ' "date" serves as the connection probe, with a 10-second timeout. Its output is
             ' reused as the text of LabelDate.
             Dim AdbCommand As AdbCommand = Adb.FormAdbCommand(device, "shell", "date")
@@ -692,18 +692,18 @@ Public Class main
         ' This flag makes adbCritical_ShotDone move the capture into the screenshot folder.
         ' TakeScreenShot leaves it unset, so its capture is only previewed.
         vars.mbOptionSaveScreenShot = True
-        _workerThreadCDLoad = New System.Threading.Thread(AddressOf pictureTaker)
-        _workerThreadCDLoad.Name = "picture taker"
-        _workerThreadCDLoad.Start()
+        _workerThreadPictureTaker = New System.Threading.Thread(AddressOf pictureTaker)
+        _workerThreadPictureTaker.Name = "picture taker"
+        _workerThreadPictureTaker.Start()
     End Sub
     Private Sub TakeScreenShot()
         ' A mirroring loop still running for the device selected before is ended first.
-        If Not _workerThreadCDLoad Is Nothing Then
-            _workerThreadCDLoad.Abort()
+        If Not _workerThreadPictureTaker Is Nothing Then
+            _workerThreadPictureTaker.Abort()
         End If
-        _workerThreadCDLoad = New System.Threading.Thread(AddressOf pictureTaker)
-        _workerThreadCDLoad.Name = "picture taker"
-        _workerThreadCDLoad.Start()
+        _workerThreadPictureTaker = New System.Threading.Thread(AddressOf pictureTaker)
+        _workerThreadPictureTaker.Name = "picture taker"
+        _workerThreadPictureTaker.Start()
     End Sub
 
     Private Sub infoPanelCtl_screenRecordAsked() Handles infoPanelCtl.screenRecordAsked

@@ -38,7 +38,7 @@ Module vars
     End Sub
 
 
-    Sub retrieveVAriables()
+    Sub retrieveVariables()
         'default screenshot path
         DEFAULTOUTPUT_SCREENSHOT = ini.LireINI("OUTPUT", "DIR_SCREENSHOT", "")
         If DEFAULTOUTPUT_SCREENSHOT.Length = 0 Then DEFAULTOUTPUT_SCREENSHOT = GetSpecialFolderPath_Screenshot() Else If ini.FolderExists(DEFAULTOUTPUT_SCREENSHOT) = False Then DEFAULTOUTPUT_SCREENSHOT = GetSpecialFolderPath_Screenshot()
@@ -63,12 +63,12 @@ Module vars
         DEFAULT_SCREENSHOT_FORMAT = ini.LireINI("SCREENSHOT", "DEFAULTFORMAT", "")
         If DEFAULT_SCREENSHOT_FORMAT.Length = 0 Then DEFAULT_SCREENSHOT_FORMAT = "PNG"
 
-        Dim r3 As String = ini.LireINI("SCREENCAST", "DEFAULTAUDIO", "")
-        If r3.Length = 0 Then
+        Dim defaultAudio As String = ini.LireINI("SCREENCAST", "DEFAULTAUDIO", "")
+        If defaultAudio.Length = 0 Then
             DEFAULT_SCREENCAST_AUDIO = "No Audio"
             DEFAULT_SCREENCAST_AUDIO_index = 0
         Else
-            If r3 = "0" Then
+            If defaultAudio = "0" Then
                 DEFAULT_SCREENCAST_AUDIO = "No Audio"
                 DEFAULT_SCREENCAST_AUDIO_index = 0
             Else
@@ -80,12 +80,12 @@ Module vars
         DEFAULT_SCREENSHOT_ROTATE = ini.LireINI("SCREENSHOT", "ROTATE", "")
         If DEFAULT_SCREENSHOT_ROTATE.Length = 0 Then DEFAULT_SCREENSHOT_ROTATE = "No"
 
-        Dim r5 As String = ini.LireINI("SCREENSHOT", "INVERTCOLOR", "")
-        If r5.Length = 0 Then
+        Dim invertColor As String = ini.LireINI("SCREENSHOT", "INVERTCOLOR", "")
+        If invertColor.Length = 0 Then
             DEFAULT_SCREENSHOT_INVERTCOLOR = False
         Else
             DEFAULT_SCREENSHOT_INVERTCOLOR = False
-            If r5.ToLower = "true" Then
+            If invertColor.ToLower = "true" Then
                 DEFAULT_SCREENSHOT_INVERTCOLOR = True
             End If
         End If
