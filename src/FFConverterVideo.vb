@@ -52,9 +52,7 @@ Public Class FFConverterVideo
     ''' </summary>
     Private Function GetShortPathName(ByVal strPath As String, Optional ByVal enumDirectoryPathLength As DirectoryPathLength = DirectoryPathLength.WindowsXP) As String
         Dim objStringBuilder As New StringBuilder(enumDirectoryPathLength)
-        Dim intReturnValue As Integer
-
-        intReturnValue = GetShortPathName(strPath, objStringBuilder, enumDirectoryPathLength)
+        GetShortPathName(strPath, objStringBuilder, enumDirectoryPathLength)
 
         Return objStringBuilder.ToString
     End Function

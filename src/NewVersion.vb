@@ -20,7 +20,7 @@ Public Class NewVersion
         ProgBar.Value = ProgBar.Maximum
 
         ' executer le setup
-        Dim processId As Long = ini.ShellExecLaunchFile(ini.defaultLocation & "setup_androidscreencast.exe", "", "")
+        ini.ShellExecLaunchFile(ini.defaultLocation & "setup_androidscreencast.exe", "", "")
 
         ' fermer le logiciel en entier
         Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -4,7 +4,7 @@ Module adbModule
     ''' Treats the path as present unless the "ls" output over adb shell contains "no such", in any
     ''' case. Empty output or any other error text therefore counts as present.
     ''' </summary>
-    Public Function testADBFileExists(ByVal indevice As RegawMOD.Android.Device, ByVal inFile As String) As String
+    Public Function testADBFileExists(ByVal indevice As RegawMOD.Android.Device, ByVal inFile As String) As Boolean
 
         Dim adbComm As RegawMOD.Android.AdbCommand = RegawMOD.Android.Adb.FormAdbCommand(indevice, "shell", "ls", inFile)
         Dim ls As String = RegawMOD.Android.Adb.ExecuteAdbCommand(adbComm.WithTimeout(5000), False)
@@ -50,7 +50,7 @@ Module adbModule
     ''' </summary>
     Public Sub removeFileADB(ByVal indevice As RegawMOD.Android.Device, ByVal inFile As String)
         Dim adbComm As RegawMOD.Android.AdbCommand = RegawMOD.Android.Adb.FormAdbCommand(indevice, "shell", "rm", inFile)
-        Dim ls As String = RegawMOD.Android.Adb.ExecuteAdbCommand(adbComm.WithTimeout(5000), False)
+        RegawMOD.Android.Adb.ExecuteAdbCommand(adbComm.WithTimeout(5000), False)
 
     End Sub
 

@@ -110,13 +110,12 @@ Module ini
 
         Try
             Dim bufStr As New System.Text.StringBuilder(MAX_ENTRY)
-            Dim Res As Integer
             Dim fichierutil As String
 
             If infichier = "" Then fichierutil = Fichier Else fichierutil = infichier
             ' A missing file, section or key leaves Defaut in the buffer. A value longer than
             ' MAX_ENTRY - 1 characters comes back truncated.
-            Res = GetPrivateProfileString(Entete, Variable, Defaut, bufStr, MAX_ENTRY, fichierutil)
+            GetPrivateProfileString(Entete, Variable, Defaut, bufStr, MAX_ENTRY, fichierutil)
 
             Return bufStr.ToString
         Catch

@@ -222,7 +222,7 @@ Module langue
         ByVal KeyName As [String], ByVal TheValue As [String])
         ' The API creates the file, section and key if they do not exist yet. A Nothing value
         ' deletes the key instead.
-        Dim x As Int32 = WritePrivateProfileString(SectionName, KeyName, TheValue, _
+        WritePrivateProfileString(SectionName, KeyName, TheValue, _
             INIPath)
     End Sub
 
@@ -232,7 +232,7 @@ Module langue
         ByVal KeyName As [String])
         ' Nothing as the value deletes this key only. The rest of the section stays.
         Dim TheValue As [String] = Nothing
-        Dim x As Int32 = WritePrivateProfileString(SectionName, KeyName, TheValue, _
+        WritePrivateProfileString(SectionName, KeyName, TheValue, _
             INIPath)
     End Sub
 
@@ -243,7 +243,7 @@ Module langue
         ByVal SectionName As [String])
         Dim KeyName As [String] = Nothing
         Dim TheValue As [String] = Nothing
-        Dim x As Int32 = WritePrivateProfileString(SectionName, KeyName, TheValue, _
+        WritePrivateProfileString(SectionName, KeyName, TheValue, _
             INIPath)
     End Sub
 

@@ -245,8 +245,7 @@ Public Class main
         Dim firstVisit As String = ini.LireINI("FIRSTVISIT", "VALUE", "")
         If Not firstVisit = "True" Then
             ini.EcrireINI("FIRSTVISIT", "VALUE", "True")
-            Dim ExecRet As Long
-            ExecRet = ini.ShellExecLaunchFile("http://www.symenex.com/setup.php?soft=AndroidScreencast", "", "")
+            ini.ShellExecLaunchFile("http://www.symenex.com/setup.php?soft=AndroidScreencast", "", "")
         End If
 
         ' Runs synchronously inside Load. The download and a possible modal dialog hold up the
@@ -324,7 +323,6 @@ Public Class main
     End Sub
 
     Private Sub getScriptLng()
-        Dim int As Integer = 0
         Dim ScriptName As String
         ScriptName = Dir(Application.StartupPath & "\language\", Microsoft.VisualBasic.FileAttribute.Directory Or Microsoft.VisualBasic.FileAttribute.Hidden Or Microsoft.VisualBasic.FileAttribute.System Or Microsoft.VisualBasic.FileAttribute.Archive)
         ' The help entry must be added first. BarListItem3_ListItemClick treats index 0 as the
@@ -882,7 +880,7 @@ Public Class main
                     ' Only the selected serial is probed. On disconnect the timer stops itself
                     ' before rescanning, and the rescan or a later selectDevice enables it again.
                     If vars.currentSerialSelected = myVectorDevices(i).serial Then
-                        Dim bConnected As Object = android.IsDeviceConnected(myVectorDevices(i).serial)
+                        Dim bConnected As Boolean = android.IsDeviceConnected(myVectorDevices(i).serial)
                         If bConnected = False Then
                             TimerCheckAlive.Enabled = False
                             ScanForDevices()
@@ -897,7 +895,7 @@ Public Class main
             ' Disabled before the message box, so a lasting error shows one box rather than one
             ' per tick.
             TimerCheckAlive.Enabled = False
-            MsgBox(ee.Message.ToString)
+            MsgBox(ee.Message)
         End Try
     End Sub
 
@@ -972,11 +970,9 @@ Public Class main
 
     Private Sub Outputdir_ListItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ListItemClickEventArgs) Handles Outputdir.ListItemClick
         If e.Index = 0 Then
-            Dim ExecRet As Long
-            ExecRet = ini.ShellExecLaunchFile(vars.DEFAULTOUTPUT_SCREENSHOT, vars.DEFAULTOUTPUT_SCREENSHOT, "")
+            ini.ShellExecLaunchFile(vars.DEFAULTOUTPUT_SCREENSHOT, vars.DEFAULTOUTPUT_SCREENSHOT, "")
         Else
-            Dim ExecRet As Long
-            ExecRet = ini.ShellExecLaunchFile(vars.DEFAULTOUTPUT_VIDEO, vars.DEFAULTOUTPUT_VIDEO, "")
+            ini.ShellExecLaunchFile(vars.DEFAULTOUTPUT_VIDEO, vars.DEFAULTOUTPUT_VIDEO, "")
         End If
     End Sub
 
