@@ -293,7 +293,7 @@ Public Class criticalADBCommand
                             ' collects whatever output is left after exit.
                             Do While Not session Is Nothing
                                 session = processAddAudio.StandardError.ReadLine()
-                                LOG &= session & vbCrLf
+                                log &= session & vbCrLf
                             Loop
                         End If
 

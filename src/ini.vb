@@ -49,13 +49,13 @@ Module ini
             End If
 
             'temp file ini
-            tempPath = defaultLocation
-            If FolderExists(tempPath) = False Then
-                MkDir(tempPath)
+            TempPath = defaultLocation
+            If FolderExists(TempPath) = False Then
+                MkDir(TempPath)
             End If
-            tempPath &= "tmp" & Path.DirectorySeparatorChar
-            If FolderExists(tempPath) = False Then
-                MkDir(tempPath)
+            TempPath &= "tmp" & Path.DirectorySeparatorChar
+            If FolderExists(TempPath) = False Then
+                MkDir(TempPath)
             End If
             'ConfigIniPath
             tmpPath &= "Symenex" & Path.DirectorySeparatorChar
@@ -71,7 +71,7 @@ Module ini
         Else
             defaultLocation = Application.StartupPath
             If defaultLocation.Substring(defaultLocation.Length - 1, 1) <> Path.DirectorySeparatorChar Then defaultLocation &= Path.DirectorySeparatorChar
-            tempPath = defaultLocation
+            TempPath = defaultLocation
             tmpPath = Path.Combine(Application.StartupPath, "Config.ini")
         End If
         ' LireINI, EcrireINI, SupprimeINI, SectionsINI and removeIni all use Fichier when no path
@@ -149,9 +149,9 @@ Module ini
         Dim lenStr As Integer
         Dim enc As System.Text.ASCIIEncoding
 
-        ' ReDim with upper bound 32768 gives 32769 bytes, one more than the MAX_ENTRY size passed
-        ' to the API.
-        ReDim Str(32768)
+        ' ReDim with upper bound MAX_ENTRY gives one byte more than the MAX_ENTRY size passed to the
+        ' API.
+        ReDim Str(MAX_ENTRY)
         Dim i As Integer = 0
 
         Try
