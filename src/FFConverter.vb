@@ -34,7 +34,7 @@ Public Class FFConverter
     
     Private process As New System.Diagnostics.Process
     Private isConverting As Boolean = False
-    Private olDConversionDone As Long
+    Private oldConversionDone As Long
     Private goConv as Boolean = False
 
     Public Event conversionStarted()
@@ -151,7 +151,7 @@ Public Class FFConverter
             goConv = True
 
             mStatusConverter = ""
-            olDConversionDone = 0
+            oldConversionDone = 0
 
 
             Raise(conversionStartedEvent)

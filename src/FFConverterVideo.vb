@@ -39,7 +39,7 @@ Public Class FFConverterVideo
     
     Private process As New System.Diagnostics.Process
     Private isConverting As Boolean = False
-    Private olDConversionDone As Long
+    Private oldConversionDone As Long
     Private goConv as Boolean = False
 
     Public Event conversionStarted()
@@ -150,7 +150,7 @@ Public Class FFConverterVideo
             goConv = True
 
             mStatusConverter = ""
-            olDConversionDone = 0
+            oldConversionDone = 0
 
 
             Raise(conversionStartedEvent)
@@ -232,8 +232,8 @@ Public Class FFConverterVideo
                         ' The running event fires only when the processed second changes.
                         ' Listeners then update at most once per media second instead of once per
                         ' progress line.
-                        If intTIME <> olDConversionDone Then
-                            olDConversionDone = intTIME
+                        If intTIME <> oldConversionDone Then
+                            oldConversionDone = intTIME
                             pourcent = 100
 
                             ' Without a positive total, the percent stays at 100.
@@ -306,7 +306,7 @@ Public Class FFConverterVideo
             goConv = True
 
             mStatusConverter = ""
-            olDConversionDone = 0
+            oldConversionDone = 0
 
 
             Raise(conversionStartedEvent)
